@@ -1,0 +1,22 @@
+Imports System.Windows.Forms
+
+Public Module LogonManager
+
+    Public Function GetLogonInformation() As LogonInformation
+
+        ' Built from the user's saved settings, so the dialog opens showing the last entries.
+        Dim logonInformation1 As New LogonInformation
+
+        Dim logonForm As New LogonForm
+
+        Dim logonInformation As LogonInformation = logonForm.Display(logonInformation1)
+
+        If Not logonForm.DialogResult = DialogResult.OK Then
+            Return Nothing
+        Else
+            Return logonInformation
+        End If
+
+    End Function
+
+End Module
