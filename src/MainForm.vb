@@ -944,11 +944,12 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' One-time setup on the first paint, guarded by TimerStopper. The order matters: rows are
+    ''' One-time setup on the first paint, guarded by TimerStopper. LayoutPanel covers the client
+    ''' area, and under Mono only it gets painted. The order matters: rows are
     ''' arranged before sizing, and sizing comes before fonts, because fonts derive from the sizes.
     ''' DefaultDurationSetter runs last and resets every wait cell to "0:00".
     ''' </summary>
-    Private Sub MainForm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub MainForm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint, LayoutPanel.Paint
         If TimerStopper = False Then
             FormatGridsAfterLoad()
             ColorChange()

@@ -1,0 +1,77 @@
+''' <summary>Starts the wallboard as Sub Main does, on a copy of the sample state file.</summary>
+Module Wallboard
+
+    Friend ReadOnly Property Settings() As Vertical.Wave.Viewpoint.GARLAVIO.QView.My.MySettings
+        Get
+            Return Vertical.Wave.Viewpoint.GARLAVIO.QView.My.MySettings.Default
+        End Get
+    End Property
+
+    ''' <summary>Starts from the settings of a first start: Mono's Reset keeps the saved values.</summary>
+    Sub ClearSettings()
+        For Each p As Configuration.SettingsProperty In Settings.Properties
+            Settings(p.Name) = New Configuration.SettingsPropertyValue(p).PropertyValue
+        Next
+    End Sub
+
+    ''' <summary>A fresh copy of the sample state file, which a test may edit.</summary>
+    Function SampleState() As String
+        Dim copy As String = Path.Combine(Path.GetTempPath(), "qview-" & Guid.NewGuid().ToString("N") & ".xml")
+        File.Copy(Path.Combine(TestContext.CurrentContext.TestDirectory, "sample-state.xml"), copy)
+        Return copy
+    End Function
+
+    ''' <summary>Signs in through the logon dialog and shows the wallboard that the start would run.</summary>
+    Function Open(ByVal userName As String, Optional ByVal server As String = Nothing) As MainForm
+        server = If(server, SampleState())
+        WhenShown(Of LogonForm)(Sub(f)
+                                    f.userNameTextBox.Text = userName
+                                    f.serverTextBox.Text = server
+                                    f.okButton.PerformClick()
+                                End Sub)
+        Dim info As LogonInformation = LogonManager.GetLogonInformation()
+        Dim board As New MainForm(New Session(server, info.UserName, info.Password), info)
+        board.Show()
+        Pump(300)
+        Return board
+    End Function
+
+    ''' <summary>Runs the action on the first visible form of that type, once the form is up.</summary>
+    Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
+        Dim poll As New Timer With {.Interval = 50}
+        AddHandler poll.Tick, Sub()
+                                  Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                  If f Is Nothing Then Return
+                                  poll.Stop()
+                                  action(f)
+                              End Sub
+        poll.Start()
+    End Sub
+
+    ''' <summary>Answers the next message box with its default button, after noting its text.</summary>
+    Sub WhenMessage(ByVal messages As List(Of String))
+        Dim poll As New Timer With {.Interval = 50}
+        AddHandler poll.Tick, Sub()
+                                  Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
+                                  If f Is Nothing Then Return
+                                  poll.Stop()
+                                  messages.Add(f.Text)
+                                  f.Close()
+                              End Sub
+        poll.Start()
+    End Sub
+
+    Sub Pump(ByVal milliseconds As Integer)
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While DateTime.Now < until
+    End Sub
+
+    ''' <summary>The wallboard's stats grid of a queue.</summary>
+    Function Grid(ByVal board As MainForm, ByVal queue As String) As DataGridView
+        Return board.LayoutPanel.Controls.OfType(Of DataGridView)().Single(Function(g) g.Name = queue & "_grid")
+    End Function
+
+End Module
