@@ -21,6 +21,22 @@ Module Wallboard
         Return copy
     End Function
 
+    ''' <summary>Changes a queue's folder in the state file, as the server would.</summary>
+    Sub Edit(ByVal state As String, ByVal queue As String, ByVal change As Action(Of XElement))
+        Dim doc As XDocument = XDocument.Load(state)
+        change(doc.Descendants("folder").Single(Function(f) f.@name = queue))
+        doc.Save(state)
+    End Sub
+
+    ''' <summary>Pumps messages until the condition holds, for at most five seconds.</summary>
+    Function Within(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim until As DateTime = DateTime.Now.AddSeconds(5)
+        Do Until condition() OrElse DateTime.Now > until
+            Pump(50)
+        Loop
+        Return condition()
+    End Function
+
     ''' <summary>Signs in through the logon dialog and shows the wallboard that the start would run.</summary>
     Function Open(ByVal userName As String, Optional ByVal server As String = Nothing) As MainForm
         server = If(server, SampleState())

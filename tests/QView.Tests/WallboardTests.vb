@@ -27,4 +27,35 @@ Public Class WallboardTests
         board.Close()
     End Sub
 
+    <Test>
+    Sub QueuedCallShowsItsWaitWhichTicksOnUntilItGoes()
+        Dim state As String = SampleState()
+        Dim board As MainForm = Open("alice", state)
+        Dim support As DataGridView = Grid(board, "Support")
+        Edit(state, "Support", Sub(q) q.Element("folder").Add(<item DbId="50" State="Queued" WaitTime="1:05"/>))
+        Assert.IsTrue(Within(Function() support(0, 0).Value = "1:05"))
+        Assert.AreEqual(Color.Red, support.Columns(0).DefaultCellStyle.BackColor)
+        Assert.IsTrue(Within(Function() support(0, 0).Value = "1:06"))
+        Edit(state, "Support", Sub(q) q.Element("folder").RemoveNodes())
+        Assert.IsTrue(Within(Function() support(0, 0).Value = "0:00"))
+        Assert.AreEqual(Color.ForestGreen, support.Columns(0).DefaultCellStyle.BackColor)
+        board.Close()
+    End Sub
+
+    <Test>
+    Sub CallsAndAgentsCrossingThresholdsChangeColours()
+        Dim state As String = SampleState()
+        Dim board As MainForm = Open("alice", state)
+        Dim support As DataGridView = Grid(board, "Support")
+        Assert.AreEqual(Color.ForestGreen, support.Columns(9).DefaultCellStyle.BackColor)
+        Assert.AreEqual(Color.ForestGreen, support.Columns(1).DefaultCellStyle.BackColor)
+        Edit(state, "Support", Sub(q) q.Elements("folder").Last().Element("item").SetAttributeValue("CallsWaitingInbound", 2))
+        Assert.IsTrue(Within(Function() support.Columns(9).DefaultCellStyle.BackColor = Color.Red))
+        Assert.AreEqual(2, support(9, 0).Value)
+        Edit(state, "Support", Sub(q) q.Elements("folder").Last().Element("item").SetAttributeValue("AgentsAvailable", 0))
+        Assert.IsTrue(Within(Function() support.Columns(1).DefaultCellStyle.BackColor = Color.Red))
+        Assert.AreEqual(Color.Red, support.Columns(9).DefaultCellStyle.BackColor)
+        board.Close()
+    End Sub
+
 End Class
