@@ -1111,9 +1111,21 @@ Public Class MainForm
         Next
     End Sub
 
+    ''' <summary>
+    ''' Repeats the calls sound while Timer1 runs; a missing file stops it as Timer4 does.
+    ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
-        My.Computer.Audio.Play(My.Settings.AudioFile, AudioPlayMode.Background)
+        If CallSoundFileMissing = False Then
+
+            Try
+                My.Computer.Audio.Play(My.Settings.AudioFile, AudioPlayMode.Background)
+
+            Catch ex As FileNotFoundException
+                CallSoundFileMissing = True
+                MsgBox("The sound file you specified for the Call Waiting audio alert" + vbCrLf + "appears to be missing.  This alert will be disabled until you" + vbCrLf + "specify a valid sound file under Options | Audio Alerts.", MsgBoxStyle.Exclamation, "File Not Found")
+            End Try
+        End If
 
     End Sub
 
@@ -1204,6 +1216,9 @@ Public Class MainForm
         Dim AA As New AudioAlerts
 
         If AA.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            ' The dialog accepts only files that exist, which ends the "File Not Found" pause.
+            CallSoundFileMissing = False
+            WaitSoundFileMissing = False
             ColorChange()
         End If
 

@@ -3,7 +3,7 @@ Public Class DialogTests
 
     <SetUp>
     Sub ResetSettings()
-        ClearSettings()
+        StartClean()
     End Sub
 
     Private Shared Function Cell(ByVal grid As DataGridView, ByVal header As String) As DataGridViewCell
@@ -41,6 +41,48 @@ Public Class DialogTests
         Dim again As MainForm = Open("alice")
         Assert.AreEqual(1, again.QueueColumnFontSizeDivider)
         again.Close()
+    End Sub
+
+    <Test>
+    Sub AudioAlertsOkSavesTheAlertButRefusesAMissingFile()
+        Dim wav As String = Path.GetTempFileName()
+        Dim board As MainForm = Open("alice")
+        Dim messages As New List(Of String)
+        WhenShown(Of AudioAlerts)(Sub(f)
+                                      f.CWEnablecbx.Checked = True
+                                      f.CWContrb.Checked = True
+                                      f.CWIntervalcb.Text = "7"
+                                      f.CWSoundtxt.Text = wav & ".missing"
+                                      WhenMessage(messages)
+                                      f.btnOK.PerformClick()
+                                      f.CWSoundtxt.Text = wav
+                                      f.btnOK.PerformClick()
+                                  End Sub)
+        board.AudioAlertsToolStripMenuItem.PerformClick()
+        board.Close()
+        Assert.AreEqual({"File Not Found"}, messages)
+        Assert.AreEqual({"Checked", "Continuous", "7", wav, "Unchecked"},
+                        {Settings.AudioEnable, Settings.AudioMode, CStr(Settings.AudioInterval), Settings.AudioFile, Settings.WaitAudioEnable})
+    End Sub
+
+    <Test>
+    Sub MissingSoundFileIsReportedOnceAndStopsTheCallsAlert(<Values("Once", "Continuous")> ByVal mode As String)
+        Settings.AudioEnable = "Checked"
+        Settings.AudioMode = mode
+        Settings.AudioInterval = 1
+        Settings.AudioFile = Path.Combine(Path.GetTempPath(), "no-such-alert.wav")
+        Dim messages As New List(Of String)
+        WhenMessage(messages)
+        Dim state As String = SampleState()
+        Dim board As MainForm = Open("alice", state)
+        Assert.IsTrue(Within(Function() messages.Count = 1))
+        Edit(state, "Support", Sub(q) q.Elements("folder").Last().Element("item").SetAttributeValue("CallsWaitingInbound", 3))
+        Assert.IsTrue(Within(Function() Grid(board, "Support").Columns(9).DefaultCellStyle.BackColor = Color.Red))
+        WhenMessage(messages)
+        Pump(2500)
+        Assert.AreEqual({"File Not Found"}, messages)
+        Assert.IsTrue(board.CallSoundFileMissing)
+        board.Close()
     End Sub
 
 End Class

@@ -3,7 +3,7 @@ Public Class LogonTests
 
     <SetUp>
     Sub ResetSettings()
-        ClearSettings()
+        StartClean()
     End Sub
 
     ''' <summary>Signs in as the start does and saves as MainForm does; then opens the dialog again.</summary>

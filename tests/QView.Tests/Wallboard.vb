@@ -7,8 +7,15 @@ Module Wallboard
         End Get
     End Property
 
-    ''' <summary>Starts from the settings of a first start: Mono's Reset keeps the saved values.</summary>
-    Sub ClearSettings()
+    Private ReadOnly Waiting As New List(Of Timer)
+
+    ''' <summary>
+    ''' Starts from the settings of a first start (Mono's Reset keeps the saved values), with no
+    ''' dialog answer left waiting from an earlier test.
+    ''' </summary>
+    Sub StartClean()
+        Waiting.ForEach(Sub(t) t.Stop())
+        Waiting.Clear()
         For Each p As Configuration.SettingsProperty In Settings.Properties
             Settings(p.Name) = New Configuration.SettingsPropertyValue(p).PropertyValue
         Next
@@ -55,6 +62,7 @@ Module Wallboard
     ''' <summary>Runs the action on the first visible form of that type, once the form is up.</summary>
     Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
         Dim poll As New Timer With {.Interval = 50}
+        Waiting.Add(poll)
         AddHandler poll.Tick, Sub()
                                   Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
                                   If f Is Nothing Then Return
@@ -67,6 +75,7 @@ Module Wallboard
     ''' <summary>Answers the next message box with its default button, after noting its text.</summary>
     Sub WhenMessage(ByVal messages As List(Of String))
         Dim poll As New Timer With {.Interval = 50}
+        Waiting.Add(poll)
         AddHandler poll.Tick, Sub()
                                   Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
                                   If f Is Nothing Then Return

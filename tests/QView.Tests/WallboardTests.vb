@@ -3,7 +3,7 @@ Public Class WallboardTests
 
     <SetUp>
     Sub ResetSettings()
-        ClearSettings()
+        StartClean()
     End Sub
 
     <Test>
