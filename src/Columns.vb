@@ -58,11 +58,11 @@ Public Class Columns
             For n As Integer = 0 To lstUnusedColumns.SelectedItems.Count - 1
                 lstSelectedColumns.Items.Add(lstUnusedColumns.SelectedItems(n))
             Next
-            ' SelectedItem is the first remaining selection, so this loop removes one moved item
-            ' per pass until none are selected.
-            While lstUnusedColumns.SelectedItems.Count > 0
-                lstUnusedColumns.Items.Remove(lstUnusedColumns.SelectedItem)
-            End While
+            ' The moved items are removed by value: Mono's ListBox keeps the old selected indexes
+            ' when an item is removed, so SelectedItem would then name another item.
+            For Each moved As Object In lstUnusedColumns.SelectedItems.Cast(Of Object)().ToArray()
+                lstUnusedColumns.Items.Remove(moved)
+            Next
         End If
     End Sub
 
@@ -77,9 +77,9 @@ Public Class Columns
             For n As Integer = 0 To lstSelectedColumns.SelectedItems.Count - 1
                 lstUnusedColumns.Items.Add(lstSelectedColumns.SelectedItems(n))
             Next
-            While lstSelectedColumns.SelectedItems.Count > 0
-                lstSelectedColumns.Items.Remove(lstSelectedColumns.SelectedItem)
-            End While
+            For Each moved As Object In lstSelectedColumns.SelectedItems.Cast(Of Object)().ToArray()
+                lstSelectedColumns.Items.Remove(moved)
+            Next
         End If
     End Sub
 End Class

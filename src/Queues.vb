@@ -65,9 +65,9 @@ Public Class Queues
             For x As Integer = 0 To lstUnusedQueues.SelectedItems.Count - 1
                 lstSelectedQueues.Items.Add(lstUnusedQueues.SelectedItems(x))
             Next
-            While lstUnusedQueues.SelectedItems.Count > 0
-                lstUnusedQueues.Items.Remove(lstUnusedQueues.SelectedItem)
-            End While
+            For Each moved As Object In lstUnusedQueues.SelectedItems.Cast(Of Object)().ToArray()
+                lstUnusedQueues.Items.Remove(moved)
+            Next
         End If
     End Sub
 
@@ -80,9 +80,9 @@ Public Class Queues
             For x As Integer = 0 To lstSelectedQueues.SelectedItems.Count - 1
                 lstUnusedQueues.Items.Add(lstSelectedQueues.SelectedItems(x))
             Next
-            While lstSelectedQueues.SelectedItems.Count > 0
-                lstSelectedQueues.Items.Remove(lstSelectedQueues.SelectedItem)
-            End While
+            For Each moved As Object In lstSelectedQueues.SelectedItems.Cast(Of Object)().ToArray()
+                lstSelectedQueues.Items.Remove(moved)
+            Next
         End If
     End Sub
 
