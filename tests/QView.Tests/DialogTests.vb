@@ -58,8 +58,10 @@ Public Class DialogTests
                                       f.CWSoundtxt.Text = wav
                                       f.btnOK.PerformClick()
                                   End Sub)
+        board.CallSoundFileMissing = True
         board.AudioAlertsToolStripMenuItem.PerformClick()
         board.Close()
+        Assert.IsFalse(board.CallSoundFileMissing)
         Assert.AreEqual({"File Not Found"}, messages)
         Assert.AreEqual({"Checked", "Continuous", "7", wav, "Unchecked"},
                         {Settings.AudioEnable, Settings.AudioMode, CStr(Settings.AudioInterval), Settings.AudioFile, Settings.WaitAudioEnable})
