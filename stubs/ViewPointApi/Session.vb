@@ -76,12 +76,14 @@ Public Class Session
         End If
     End Sub
 
-    ''' <summary>A file caught half written is read again on the next poll.</summary>
+    ''' <summary>A file caught half written, or while an editor replaces it, is read again on the next poll.</summary>
     Private Sub Reload(ByVal state As Object)
         If File.GetLastWriteTimeUtc(_path) = _stamp Then Return
         Try
             Load()
         Catch ex As Xml.XmlException
+            Return
+        Catch ex As IOException
             Return
         End Try
         SyncLock _subscribed
