@@ -6,10 +6,6 @@ Public Class DialogTests
         StartClean()
     End Sub
 
-    Private Shared Function Cell(ByVal grid As DataGridView, ByVal header As String) As DataGridViewCell
-        Return grid(grid.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = header).Index, 0)
-    End Function
-
     <Test>
     Sub FontSizesEnlargeTheCellsAndAreKeptUnlessCancelled()
         Dim board As MainForm = Open("alice")

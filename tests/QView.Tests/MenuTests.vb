@@ -15,8 +15,8 @@ Public Class MenuTests
         Next
     End Sub
 
-    Private Shared Function Rows(ByVal board As MainForm) As String()
-        Return board.LayoutPanel.Controls.OfType(Of DataGridView)().OrderBy(Function(g) board.LayoutPanel.GetRow(g)).Select(Function(g) g.Name).ToArray()
+    Private Shared Function RowNames(ByVal board As MainForm) As String()
+        Return Rows(board).Select(Function(g) g.Name).ToArray()
     End Function
 
     <Test>
@@ -44,7 +44,7 @@ Public Class MenuTests
         Assert.AreEqual(1, messages.Count)
         Assert.AreEqual({"After Hours", "Sales", "Support"}, Settings.SelectedQueues.Cast(Of String)().ToArray())
         Assert.AreEqual({"Billing"}, Settings.UnusedQueues.Cast(Of String)().ToArray())
-        Assert.AreEqual({"After Hours_grid", "Sales_grid", "Support_grid", "Billing_grid"}, Rows(board))
+        Assert.AreEqual({"After Hours_grid", "Sales_grid", "Support_grid", "Billing_grid"}, RowNames(board))
         board.Close()
     End Sub
 
@@ -61,7 +61,7 @@ Public Class MenuTests
         board.QueuesToolStripMenuItem.PerformClick()
         Assert.AreEqual({"Sales", "Support", "Billing", "After Hours"}, Settings.SelectedQueues.Cast(Of String)().ToArray())
         Assert.AreEqual({"Placeholder"}, Settings.UnusedQueues.Cast(Of String)().ToArray())
-        Assert.AreEqual({"Sales_grid", "Support_grid", "Billing_grid", "After Hours_grid"}, Rows(board))
+        Assert.AreEqual({"Sales_grid", "Support_grid", "Billing_grid", "After Hours_grid"}, RowNames(board))
         board.Close()
     End Sub
 

@@ -61,27 +61,25 @@ Module Wallboard
 
     ''' <summary>Runs the action on the first visible form of that type, once the form is up.</summary>
     Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
-        Dim poll As New Timer With {.Interval = 50}
-        Waiting.Add(poll)
-        AddHandler poll.Tick, Sub()
-                                  Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                  If f Is Nothing Then Return
-                                  poll.Stop()
-                                  action(f)
-                              End Sub
-        poll.Start()
+        WhenUp(Function(x) TypeOf x Is T, Sub(f) action(CType(f, T)))
     End Sub
 
     ''' <summary>Answers the next message box with its default button, after noting its text.</summary>
     Sub WhenMessage(ByVal messages As List(Of String))
+        WhenUp(Function(x) x.GetType().Name = "MessageBoxForm", Sub(f)
+                                                                     messages.Add(f.Text)
+                                                                     f.Close()
+                                                                 End Sub)
+    End Sub
+
+    Private Sub WhenUp(ByVal wanted As Func(Of Form, Boolean), ByVal action As Action(Of Form))
         Dim poll As New Timer With {.Interval = 50}
         Waiting.Add(poll)
         AddHandler poll.Tick, Sub()
-                                  Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
+                                  Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso wanted(x))
                                   If f Is Nothing Then Return
                                   poll.Stop()
-                                  messages.Add(f.Text)
-                                  f.Close()
+                                  action(f)
                               End Sub
         poll.Start()
     End Sub
@@ -97,6 +95,16 @@ Module Wallboard
     ''' <summary>The wallboard's stats grid of a queue.</summary>
     Function Grid(ByVal board As MainForm, ByVal queue As String) As DataGridView
         Return board.LayoutPanel.Controls.OfType(Of DataGridView)().Single(Function(g) g.Name = queue & "_grid")
+    End Function
+
+    ''' <summary>The wallboard's stats grids from its top row down.</summary>
+    Function Rows(ByVal board As MainForm) As DataGridView()
+        Return board.LayoutPanel.Controls.OfType(Of DataGridView)().OrderBy(Function(g) board.LayoutPanel.GetRow(g)).ToArray()
+    End Function
+
+    ''' <summary>A grid's cell under a header.</summary>
+    Function Cell(ByVal grid As DataGridView, ByVal header As String) As DataGridViewCell
+        Return grid(grid.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = header).Index, 0)
     End Function
 
 End Module
