@@ -152,6 +152,34 @@ Public Class MenuTests
     End Sub
 
     <Test>
+    Sub AboutLinksOpenWithXdgOpenAndTheProgramKeepsRunning()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "qview-" & Guid.NewGuid().ToString("N"))
+        Dim opened As String = Path.Combine(folder, "opened.txt")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & opened & """" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(folder, "xdg-open")).WaitForExit()
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & oldPath)
+        Dim board As MainForm = Open("alice")
+        Dim stillOpen As Boolean
+        Dim click = GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        WhenShown(Of AboutBox)(Sub(f)
+                                   For Each link As LinkLabel In {f.llblWebSite, f.LinkLabel1}
+                                       click.Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+                                   Next
+                                   Within(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = 2)
+                                   stillOpen = f.Visible
+                                   f.Button1.PerformClick()
+                               End Sub)
+        board.AboutToolStripMenuItem.PerformClick()
+        Environment.SetEnvironmentVariable("PATH", oldPath)
+        Assert.AreEqual({"www.northwindsystems.example", "mailto:Q-View@northwindsystems.example"}, File.ReadAllLines(opened))
+        Assert.IsTrue(stillOpen)
+        Assert.IsTrue(board.Visible)
+        board.Close()
+    End Sub
+
+    <Test>
     Sub WindowIsKeptForTheSameUserOnExitAndResetForAnother()
         Dim board As MainForm = Open("alice")
         Dim sales As DataGridView = Grid(board, "Sales")
