@@ -149,8 +149,15 @@ Public Class AudioAlerts
                 Exit Sub
             End If
         End If
-        ' The dialog closes only after this handler returns, so the saves below still run. Both
-        ' Exit Sub paths above return before this line, which keeps the dialog open.
+        ' Continuous mode saves its interval with CInt below, which needs a number, and the
+        ' wallboard's alert timers need at least 1 second.
+        If (Me.CWOncerb.Checked = False AndAlso Not (IsNumeric(Me.CWIntervalcb.Text) AndAlso CInt(Me.CWIntervalcb.Text) >= 1)) Or
+           (Me.LWDOncerb.Checked = False AndAlso Not (IsNumeric(Me.LWDIntervalcb.Text) AndAlso CInt(Me.LWDIntervalcb.Text) >= 1)) Then
+            MessageBox.Show("Numbers only, please.")
+            Exit Sub
+        End If
+        ' The dialog closes only after this handler returns, so the saves below still run. Every
+        ' Exit Sub path above returns before this line, which keeps the dialog open.
         Me.DialogResult = Windows.Forms.DialogResult.OK
         ' CheckState.ToString gives "Checked" or "Unchecked". The Load handler compares against
         ' exactly these strings, so the saved form and the check must stay in step.
@@ -162,8 +169,7 @@ Public Class AudioAlerts
             My.Settings.AudioMode = "Once"
         Else
             My.Settings.AudioMode = "Continuous"
-            ' CInt rounds half to even, so "2.5" saves 2 and "3.5" saves 4. Text that is not
-            ' numeric makes CInt throw here.
+            ' CInt rounds half to even, so "2.5" saves 2 and "3.5" saves 4.
             My.Settings.AudioInterval = CInt(Me.CWIntervalcb.Text)
         End If
         If Me.LWDOncerb.Checked = True Then
@@ -244,8 +250,10 @@ Public Class AudioAlerts
         ' warning while the form opens.
         Me.CWIntervalcb.Text = My.Settings.AudioInterval
         Me.CWSoundtxt.Text = My.Settings.AudioFile
+        WAVFileName = My.Settings.AudioFile
         Me.LWDIntervalcb.Text = My.Settings.WaitAudioInterval
         Me.LWDSoundtxt.Text = My.Settings.WaitAudioFile
+        LWDWAVFileName = My.Settings.WaitAudioFile
     End Sub
     Private Sub CWIntervalcb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CWIntervalcb.TextChanged
         ' Runs on every text change. Clearing the box shows the message, since empty text is not

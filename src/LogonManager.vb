@@ -10,6 +10,7 @@ Public Module LogonManager
         Dim logonForm As New LogonForm
 
         Dim logonInformation As LogonInformation = logonForm.Display(logonInformation1)
+        logonForm.Dispose()
 
         If Not logonForm.DialogResult = DialogResult.OK Then
             Return Nothing

@@ -7,8 +7,8 @@ Imports System.Media
 
 ''' <summary>
 ''' Wallboard window. It holds one stats grid per queue in LayoutPanel and, per queue, a hidden call
-''' grid in the form's own Controls. Grids are paired purely by name: folder Name + "_grid" and
-''' folder Name + "_callgrid".
+''' grid in the form's own Controls. Grids are paired purely by name: folder DisplayName + "_grid"
+''' and folder DisplayName + "_callgrid", the names the queue settings hold.
 ''' </summary>
 Public Class MainForm
 
@@ -79,10 +79,10 @@ Public Class MainForm
         If (My.Settings.LastMainFormLocation <> LastMainFormLocation) And (SameUser = True) Then
             Location = My.Settings.LastMainFormLocation
         Else
-            Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
-            Top = (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2
             Me.Height = 450
             Me.Width = 700
+            Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
+            Top = (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2
         End If
 
         QueueFolders = _session.Folders("shared").Folders()
@@ -188,7 +188,7 @@ Public Class MainForm
 
                     With CallMonitorGrid
                         .Visible = False
-                        .Name = QueueFolders.Item(i).Name + "_callgrid"
+                        .Name = QueueFolders.Item(i).DisplayName + "_callgrid"
                         .DataSource = CallMonitorCollection
                         Controls.Add(CallMonitorGrid)
                     End With
@@ -236,7 +236,7 @@ Public Class MainForm
                         ' hides a threshold colour. GridCellClick also clears any selection.
                         .DefaultCellStyle.SelectionBackColor = .DefaultCellStyle.BackColor
                         .DefaultCellStyle.SelectionForeColor = .DefaultCellStyle.ForeColor
-                        .Name = QueueFolders.Item(i).Name + "_grid"
+                        .Name = QueueFolders.Item(i).DisplayName + "_grid"
                         ' The grid is placed at the folder index i, not at a queue count.
                         ' Rowenator later moves every grid to its selected position.
                         LayoutPanel.Controls.Add(QueueStatsMonitorGrid, 0, i)
@@ -287,7 +287,7 @@ Public Class MainForm
                             .ScrollBars = ScrollBars.None
                             .DefaultCellStyle.SelectionBackColor = .DefaultCellStyle.BackColor
                             .DefaultCellStyle.SelectionForeColor = .DefaultCellStyle.ForeColor
-                            .Name = QueueFolders.Item(i).Name + "_grid"
+                            .Name = QueueFolders.Item(i).DisplayName + "_grid"
                             LayoutPanel.Controls.Add(QueueStatsMonitorGrid, 0, i)
                             .Dock = DockStyle.Fill
                             .DataSource = folderViewCollection
@@ -519,18 +519,18 @@ Public Class MainForm
             If TypeOf [item] Is DataGridView Then
                 Dim GridControl As DataGridView = CType([item], DataGridView)
                 With GridControl
-                    ' This matches only when calls.Parent.Parent.Name equals the queue folder Name
-                    ' the constructor used for "_callgrid".
-                    If .Name = calls.Parent.Parent.Name & "_callgrid" Then
+                    ' This matches only when calls.Parent.Parent.DisplayName equals the queue
+                    ' folder DisplayName the constructor used for "_callgrid".
+                    If .Name = calls.Parent.Parent.DisplayName & "_callgrid" Then
 
                         For Each [units] In LayoutPanel.Controls
                             If TypeOf [units] Is DataGridView Then
                                 Dim Grids As DataGridView = CType([units], DataGridView)
-                                ' Stats grids are named folder Name + "_grid", so stripping the
+                                ' Stats grids are named folder DisplayName + "_grid", so stripping the
                                 ' suffix gives the same key as the call grid. If no grid matches,
                                 ' CurrentGrid stays Nothing and the Try below logs the failure.
                                 CurrentControlName = Remove(Grids.Name, "_grid")
-                                If CurrentControlName = calls.Parent.Parent.Name Then
+                                If CurrentControlName = calls.Parent.Parent.DisplayName Then
                                     CurrentGrid = Grids
                                     Exit For
                                 End If
@@ -682,6 +682,9 @@ Public Class MainForm
                                                 WaitForPositionhh = GridControl(0, 0).Value.Substring(0, WaitToRemove)
                                             End If
                                             WaitForPositionmm = GridControl(0, 0).Value.Substring((WaitToRemove + 1), 2)
+                                        Else
+                                            WaitForPositionhh = 0
+                                            WaitForPositionmm = 0
                                         End If
 
 
@@ -1371,6 +1374,9 @@ Public Class MainForm
             Rowenator()
             ResizeGrids()
             FormatGridFonts()
+        Else
+            ' The dialog's Reload clears the queue settings before OK; this restores the saved ones.
+            My.Settings.Reload()
         End If
         If aot = True Then Me.TopMost = True
 

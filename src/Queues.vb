@@ -91,8 +91,9 @@ Public Class Queues
         lstSelectedQueues.Items.Clear()
         My.Settings.UnusedQueues.Clear()
         My.Settings.SelectedQueues.Clear()
-        ' These cleared settings are saved only if OK is pressed afterwards; every matching queue
-        ' starts in the selected list.
+        ' These cleared settings are saved only if OK is pressed afterwards, and the wallboard
+        ' reloads the saved ones on any other close; every matching queue starts in the selected
+        ' list.
         My.Settings.UnusedQueues.Add("Placeholder")
 
         Dim userQueues As FolderCollection = _session.Folders("shared").Folders

@@ -52,15 +52,30 @@ Public Class DialogTests
                                       WhenMessage(messages)
                                       f.btnOK.PerformClick()
                                       f.CWSoundtxt.Text = wav
+                                      f.LWDEnablecbx.Checked = True
+                                      f.LWDContrb.Checked = True
+                                      f.LWDSoundtxt.Text = wav
+                                      For Each interval As ComboBox In {f.CWIntervalcb, f.LWDIntervalcb}
+                                          Dim kept As String = interval.Text
+                                          WhenMessage(messages)
+                                          interval.Text = ""
+                                          WhenMessage(messages)
+                                          f.btnOK.PerformClick()
+                                          interval.Text = "0"
+                                          WhenMessage(messages)
+                                          f.btnOK.PerformClick()
+                                          interval.Text = kept
+                                      Next
                                       f.btnOK.PerformClick()
                                   End Sub)
         board.CallSoundFileMissing = True
         board.AudioAlertsToolStripMenuItem.PerformClick()
         board.Close()
         Assert.IsFalse(board.CallSoundFileMissing)
-        Assert.AreEqual({"File Not Found"}, messages)
-        Assert.AreEqual({"Checked", "Continuous", "7", wav, "Unchecked"},
-                        {Settings.AudioEnable, Settings.AudioMode, CStr(Settings.AudioInterval), Settings.AudioFile, Settings.WaitAudioEnable})
+        Assert.AreEqual({"File Not Found", "", "", "", "", "", ""}, messages)
+        Assert.AreEqual({"Checked", "Continuous", "7", wav, "Checked", "Continuous", "5"},
+                        {Settings.AudioEnable, Settings.AudioMode, CStr(Settings.AudioInterval), Settings.AudioFile,
+                         Settings.WaitAudioEnable, Settings.WaitAudioMode, CStr(Settings.WaitAudioInterval)})
     End Sub
 
     <Test>

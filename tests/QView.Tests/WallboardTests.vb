@@ -30,8 +30,9 @@ Public Class WallboardTests
     <Test>
     Sub QueuedCallShowsItsWaitWhichTicksOnUntilItGoes()
         Dim state As String = SampleState()
+        Edit(state, "Support", Sub(q) q.SetAttributeValue("displayName", "Customer Support"))
         Dim board As MainForm = Open("alice", state)
-        Dim support As DataGridView = Grid(board, "Support")
+        Dim support As DataGridView = Grid(board, "Customer Support")
         Edit(state, "Support", Sub(q) q.Element("folder").Add(<item DbId="50" State="Queued" WaitTime="1:05"/>))
         Assert.IsTrue(Within(Function() support(0, 0).Value = "1:05"))
         Assert.AreEqual(Color.Red, support.Columns(0).DefaultCellStyle.BackColor)
