@@ -74,9 +74,8 @@ Public Class MainForm
         My.Settings.QueueNames.Clear()
         ' -32000,-32000 is where Windows places a minimized window. A location saved while
         ' minimized is therefore ignored and the window is centred instead.
-        Dim LastMainFormLocation As New Point(-32000, -32000)
-        Dim defaultLocation As New Point(10, 10)
-        If (My.Settings.LastMainFormLocation <> LastMainFormLocation) And (SameUser = True) Then
+        Dim MinimizedLocation As New Point(-32000, -32000)
+        If (My.Settings.LastMainFormLocation <> MinimizedLocation) And (SameUser = True) Then
             Location = My.Settings.LastMainFormLocation
         Else
             Me.Height = 450
@@ -99,14 +98,14 @@ Public Class MainForm
         LayoutPanel.RowCount = rowcount
 
 
-        Dim QueueMonitorFilter As String = "No"
+        Dim SelectEveryQueue As String = "No"
 
 
         ' This assumes SelectedQueues has at least one entry. A first entry of "Placeholder" marks
         ' unset settings, so every queue is selected and given default thresholds below.
         If My.Settings.SelectedQueues.Item(0) = "Placeholder" Then
             My.Settings.SelectedQueues.Clear()
-            QueueMonitorFilter = "Yes"
+            SelectEveryQueue = "Yes"
         End If
 
         If SameUser = True Then
@@ -144,7 +143,7 @@ Public Class MainForm
                 QueueCount = QueueCount + 1
                 ' Thresholds are added in the same order as QueueNames, so index X lines up across
                 ' all lists. Defaults are 1 call, 1 agent and 60 seconds of wait.
-                If QueueMonitorFilter = "Yes" Or SameUser = False Then
+                If SelectEveryQueue = "Yes" Or SameUser = False Then
                     My.Settings.SelectedQueues.Add(QueueFolders.Item(i).DisplayName)
                     My.Settings.LastCallsWarningThresholds.Add("1")
                     My.Settings.LastCallsAlertThresholds.Add("1")
@@ -154,8 +153,6 @@ Public Class MainForm
                     My.Settings.LastWaitAlertThresholds.Add("60")
                 End If
                 My.Settings.Save()
-
-                Dim ConvertedQueueName As String = QueueFolders.Item(i).DisplayName.Replace("&", "&&")
 
 
                 If Not QueueFolders.Item(i).Folders("Calls") Is Nothing Then
@@ -223,8 +220,8 @@ Public Class MainForm
                     AddHandler QueueStatsMonitorGrid.CellStateChanged, AddressOf GridCellClick
                     AddHandler QueueStatsMonitorGrid.MouseUp, AddressOf GridMouseUp
                     AddHandler QueueStatsMonitorGrid.DataError, AddressOf QueueStatsMonitorGrid_DataError
-                    Dim Column5 As New DataGridViewTextBoxColumn
-                    With Column5
+                    Dim LongestWaitColumn As New DataGridViewTextBoxColumn
+                    With LongestWaitColumn
                         .HeaderText = "Longest Wait Duration:"
                         .Name = "LWD"
                         .ValueType = GetType(String)
@@ -251,7 +248,7 @@ Public Class MainForm
 
                         ' The added "LWD" column is put after the bound columns. FormatGridsOnLoad
                         ' finds it by its header "Longest Wait Duration:".
-                        .Columns.Insert(.Columns.Count, Column5)
+                        .Columns.Insert(.Columns.Count, LongestWaitColumn)
                     End With
                 Else
                     If Not QueueFolders.Item(i).Folders("Queue Monitor") Is Nothing Then
@@ -276,8 +273,8 @@ Public Class MainForm
                         AddHandler QueueStatsMonitorGrid.CellStateChanged, AddressOf GridCellClick
                         AddHandler QueueStatsMonitorGrid.MouseUp, AddressOf GridMouseUp
                         AddHandler QueueStatsMonitorGrid.DataError, AddressOf QueueStatsMonitorGrid_DataError
-                        Dim Column5 As New DataGridViewTextBoxColumn
-                        With Column5
+                        Dim LongestWaitColumn As New DataGridViewTextBoxColumn
+                        With LongestWaitColumn
                             .HeaderText = "Longest Wait Duration:"
                             .Name = "LWD"
                             .ValueType = GetType(String)
@@ -298,7 +295,7 @@ Public Class MainForm
                                 columnpointer.Width = 120
                             Next
 
-                            .Columns.Insert(.Columns.Count, Column5)
+                            .Columns.Insert(.Columns.Count, LongestWaitColumn)
                         End With
                     End If
                 End If
@@ -400,8 +397,8 @@ Public Class MainForm
     ''' </summary>
     Friend Sub FormatGridFonts()
         Dim i As Integer
-        Dim j As Integer = 1
-        Dim a As Integer = 1
+        Dim queueFontSize As Integer = 1
+        Dim otherFontSize As Integer = 1
 
         Try
             For Each grid In LayoutPanel.Controls
@@ -432,25 +429,25 @@ Public Class MainForm
                                 ' divider 8 gives 7.5, which rounds to an 8 pt font, and divider 3
                                 ' gives 20 pt.
                                 If (.Rows.Item(0).Height > .Columns(i).Width) Then
-                                    j = .Columns(i).Width / QueueColumnFontSizeDivider
+                                    queueFontSize = .Columns(i).Width / QueueColumnFontSizeDivider
                                 Else
-                                    j = .Rows.Item(0).Height / QueueColumnFontSizeDivider
+                                    queueFontSize = .Rows.Item(0).Height / QueueColumnFontSizeDivider
                                 End If
 
                                 ' Font rejects a size of 0, so a tiny cell is clamped to 1.
-                                If j = 0 Then j = 1
+                                If queueFontSize = 0 Then queueFontSize = 1
 
-                                .Rows.Item(0).Cells(i).Style.Font = New Font("arial", j, FontStyle.Underline)
+                                .Rows.Item(0).Cells(i).Style.Font = New Font("arial", queueFontSize, FontStyle.Underline)
                                 .Columns(i).DefaultCellStyle.WrapMode = DataGridViewTriState.True
                             Else
                                 If (.Rows.Item(0).Height > .Columns(i).Width) Then
-                                    a = .Columns(i).Width / OtherColumnsFontSizeDivider
+                                    otherFontSize = .Columns(i).Width / OtherColumnsFontSizeDivider
                                 Else
-                                    a = .Rows.Item(0).Height / OtherColumnsFontSizeDivider
+                                    otherFontSize = .Rows.Item(0).Height / OtherColumnsFontSizeDivider
                                 End If
 
-                                If a = 0 Then a = 1
-                                .Rows.Item(0).Cells(i).Style.Font = New Font("arial", a, FontStyle.Regular)
+                                If otherFontSize = 0 Then otherFontSize = 1
+                                .Rows.Item(0).Cells(i).Style.Font = New Font("arial", otherFontSize, FontStyle.Regular)
                             End If
                         Next
 
@@ -503,35 +500,28 @@ Public Class MainForm
         Dim longestQueuedAt As String = ""
         Dim longestWait As Integer = 0
         Dim longestWaitMMSS As String = "0:00"
-        Dim longestWaitSec As Integer = 0
-        Dim longestWaitMin As Integer = 0
-        Dim longestWaitInt As Integer = 0
-        Dim longestSecInt As Integer = 0
-        Dim longestHoldSecInt As Integer = 0
         Dim CurrentQueueTime As Integer = 0
-        Dim CurrentQueueTimeMMSS As String = ""
-        Dim CurrentControlName As String = ""
+        Dim StatsGridQueueName As String = ""
         Dim CurrentGrid As DataGridView = Nothing
         Dim calls As CallItemViewCollection = CType(sender, CallItemViewCollection)
-        Dim CallsSubscribed As Boolean = False
 
         For Each [item] In Me.Controls
             If TypeOf [item] Is DataGridView Then
-                Dim GridControl As DataGridView = CType([item], DataGridView)
-                With GridControl
+                Dim CallGrid As DataGridView = CType([item], DataGridView)
+                With CallGrid
                     ' This matches only when calls.Parent.Parent.DisplayName equals the queue
                     ' folder DisplayName the constructor used for "_callgrid".
                     If .Name = calls.Parent.Parent.DisplayName & "_callgrid" Then
 
-                        For Each [units] In LayoutPanel.Controls
-                            If TypeOf [units] Is DataGridView Then
-                                Dim Grids As DataGridView = CType([units], DataGridView)
+                        For Each statsItem In LayoutPanel.Controls
+                            If TypeOf statsItem Is DataGridView Then
+                                Dim StatsGrid As DataGridView = CType(statsItem, DataGridView)
                                 ' Stats grids are named folder DisplayName + "_grid", so stripping the
                                 ' suffix gives the same key as the call grid. If no grid matches,
                                 ' CurrentGrid stays Nothing and the Try below logs the failure.
-                                CurrentControlName = Remove(Grids.Name, "_grid")
-                                If CurrentControlName = calls.Parent.Parent.DisplayName Then
-                                    CurrentGrid = Grids
+                                StatsGridQueueName = Remove(StatsGrid.Name, "_grid")
+                                If StatsGridQueueName = calls.Parent.Parent.DisplayName Then
+                                    CurrentGrid = StatsGrid
                                     Exit For
                                 End If
                             End If
@@ -545,13 +535,12 @@ Public Class MainForm
                             If CallCount = 0 Then
                                 CurrentGrid.Rows(0).Cells(0).Value = "0:00"
                             ElseIf CallCount >= 1 Then
-                                CallsSubscribed = True
-                                For row As Integer = 0 To GridControl.Rows.Count - 1
+                                For row As Integer = 0 To CallGrid.Rows.Count - 1
                                     ' Column 18 holds the call state and column 37 the time text.
                                     ' These indexes depend on the column order the bound call
                                     ' collection produces.
-                                    If (GridControl.Item(18, row).Value = "Queued" Or GridControl.Item(18, row).Value = "Ringing") Then
-                                        longestQueuedAt = GridControl.Item(37, row).Value
+                                    If (CallGrid.Item(18, row).Value = "Queued" Or CallGrid.Item(18, row).Value = "Ringing") Then
+                                        longestQueuedAt = CallGrid.Item(37, row).Value
                                         If longestQueuedAt <> "" Then
                                             ' Dropping the colon turns the time text into a number
                                             ' that orders the same way: "1:05" becomes 105, which
@@ -591,14 +580,13 @@ Public Class MainForm
     ''' </summary>
     Private Sub ColorChange(Optional LongestWaitDuration As Integer = 0)
 
-        Dim CallsAreSubscribed As Boolean = False
-        Dim CurrentFormName As String = ""
-        Dim CurrentControlName As String = ""
-        Dim WaitToRemove As Integer = 0
-        Dim PlaySound2 As Boolean = False
-        Dim SoundCheck As String = ""
-        Dim WaitForPositionhh As Integer = 0
-        Dim WaitForPositionmm As Integer = 0
+        Dim PlayWaitSound As Boolean = False
+        Dim CallGridQueueName As String = ""
+        Dim StatsGridQueueName As String = ""
+        Dim ColonIndex As Integer = 0
+        Dim PlayCallsSound As Boolean = False
+        Dim WaitMinutes As Integer = 0
+        Dim WaitSeconds As Integer = 0
 
         Dim WaitDuration As Integer = 0
 
@@ -638,7 +626,7 @@ Public Class MainForm
                                         ' Hidden columns and hidden grids never raise the calls
                                         ' sound.
                                         If GridControl.Columns(9).Visible = True AndAlso GridControl.Visible = True Then
-                                            PlaySound2 = True
+                                            PlayCallsSound = True
                                         End If
                                     End If
                                 ElseIf .Item(9, 0).Value >= My.Settings.LastCallsWarningThresholds(X) And .Item(9, 0).Value < My.Settings.LastCallsAlertThresholds(X) Then
@@ -662,36 +650,36 @@ Public Class MainForm
                             ' The wait column is coloured only for queues that have a hidden
                             ' "_callgrid" partner. Queues without a Calls folder keep whatever
                             ' colour FormatGridsOnLoad gave them.
-                            For Each [units] In Me.Controls
-                                If TypeOf [units] Is DataGridView Then
-                                    Dim GridHandler As DataGridView = CType([units], DataGridView)
-                                    CurrentControlName = Remove(GridControl.Name, "_grid")
-                                    CurrentFormName = Remove(GridHandler.Name, "_callgrid")
+                            For Each callItem In Me.Controls
+                                If TypeOf callItem Is DataGridView Then
+                                    Dim CallGrid As DataGridView = CType(callItem, DataGridView)
+                                    StatsGridQueueName = Remove(GridControl.Name, "_grid")
+                                    CallGridQueueName = Remove(CallGrid.Name, "_callgrid")
 
-                                    If CurrentControlName = CurrentFormName Then
+                                    If StatsGridQueueName = CallGridQueueName Then
 
                                         If GridControl(0, 0).Value IsNot Nothing Then
                                             ' The wait text is "m:ss" or ":ss" as Timer2 writes
                                             ' it. The colon index is 0 for ":ss", so the minutes
                                             ' become 0. Substring needs two characters after the
                                             ' colon, or it throws.
-                                            WaitToRemove = GridControl(0, 0).Value.IndexOf(":")
-                                            If WaitToRemove = 0 Then
-                                                WaitForPositionhh = 0
+                                            ColonIndex = GridControl(0, 0).Value.IndexOf(":")
+                                            If ColonIndex = 0 Then
+                                                WaitMinutes = 0
                                             Else
-                                                WaitForPositionhh = GridControl(0, 0).Value.Substring(0, WaitToRemove)
+                                                WaitMinutes = GridControl(0, 0).Value.Substring(0, ColonIndex)
                                             End If
-                                            WaitForPositionmm = GridControl(0, 0).Value.Substring((WaitToRemove + 1), 2)
+                                            WaitSeconds = GridControl(0, 0).Value.Substring((ColonIndex + 1), 2)
                                         Else
-                                            WaitForPositionhh = 0
-                                            WaitForPositionmm = 0
+                                            WaitMinutes = 0
+                                            WaitSeconds = 0
                                         End If
 
 
                                         ' This gives seconds: "2:15" is 2*60+15 = 135, and ":07"
                                         ' is 7. With the default alert of 60, a 1:00 wait turns
                                         ' red.
-                                        WaitDuration = (WaitForPositionhh * 60) + WaitForPositionmm
+                                        WaitDuration = (WaitMinutes * 60) + WaitSeconds
 
                                         If WaitDuration >= My.Settings.LastWaitAlertThresholds(X) Then
                                             If GridControl.Columns(0).DefaultCellStyle.BackColor = Color.Red Then
@@ -704,7 +692,7 @@ Public Class MainForm
 
                                             If My.Settings.WaitAudioEnable = "Checked" Then
                                                 If GridControl.Columns(0).Visible = True AndAlso GridControl.Visible = True Then
-                                                    CallsAreSubscribed = True
+                                                    PlayWaitSound = True
                                                 End If
                                             End If
                                         ElseIf WaitDuration >= My.Settings.LastWaitWarningThresholds(X) And WaitDuration < My.Settings.LastWaitAlertThresholds(X) Then
@@ -729,7 +717,7 @@ Public Class MainForm
             Log("An error occurred in ColorChange" & vbCrLf & vbCrLf & ex.ToString)
         End Try
 
-        If PlaySound2 = True Then
+        If PlayCallsSound = True Then
             ' In "Once" mode the sound plays only on the pass where the column first turns red. A
             ' missing file sets a flag, so the message box shows one time and later passes skip
             ' playback.
@@ -756,7 +744,7 @@ Public Class MainForm
             Timer1.Enabled = False
         End If
 
-        If CallsAreSubscribed = True Then
+        If PlayWaitSound = True Then
             If My.Settings.WaitAudioMode = "Once" Then
                 If WaitWasRed = False AndAlso WaitSoundFileMissing = False Then
 
@@ -1474,15 +1462,15 @@ Public Class MainForm
     ''' and "A_gridB_grid" becomes "AB_grid".
     ''' </summary>
     Public Shared Function Remove(ByVal value As String, _
-          ByVal remove__1 As String) As String
+          ByVal textToRemove As String) As String
 
-        Dim index As Integer = value.IndexOf(remove__1)
+        Dim index As Integer = value.IndexOf(textToRemove)
 
         ' -1 if not found.
         If index >= 0 Then
 
             ' Remove from the index onwards.
-            Return value.Remove(index, remove__1.Length)
+            Return value.Remove(index, textToRemove.Length)
 
         End If
 
@@ -1530,44 +1518,44 @@ Public Class MainForm
                     ' tick.
                     If GridControl(0, 0).Value <> "0:00" And GridControl(0, 0).Value <> "" Then
 
-                        Dim RemoveColon As String = ""
-                        Dim WaitToRemove As Integer = 0
-                        Dim WaitForPositionhh As Integer = 0
-                        Dim WaitForPositionmm As Integer = 0
-                        Dim WaitForMM As String
+                        Dim WaitText As String = ""
+                        Dim ColonIndex As Integer = 0
+                        Dim WaitMinutes As Integer = 0
+                        Dim WaitSeconds As Integer = 0
+                        Dim SecondsText As String
 
-                        RemoveColon = GridControl(0, 0).Value
-                        If RemoveColon.Contains(":") Then
+                        WaitText = GridControl(0, 0).Value
+                        If WaitText.Contains(":") Then
 
 
-                            WaitToRemove = RemoveColon.IndexOf(":")
-                            If WaitToRemove = 0 Then
-                                WaitForPositionhh = 0
+                            ColonIndex = WaitText.IndexOf(":")
+                            If ColonIndex = 0 Then
+                                WaitMinutes = 0
                             Else
-                                WaitForPositionhh = RemoveColon.Substring(0, WaitToRemove)
+                                WaitMinutes = WaitText.Substring(0, ColonIndex)
                             End If
-                            WaitForPositionmm = RemoveColon.Substring((WaitToRemove + 1), 2)
+                            WaitSeconds = WaitText.Substring((ColonIndex + 1), 2)
 
                             ' Increments the seconds part with rollover. "0:09" becomes ":10",
                             ' ":59" becomes "1:00", and "2:59" becomes "3:00". With zero minutes
                             ' the text is written as ":ss", which ColorChange parses through colon
                             ' index 0.
-                            If WaitForPositionmm <> 59 Then
-                                WaitForPositionmm = WaitForPositionmm + 1
-                                If WaitForPositionmm < 10 Then
-                                    WaitForMM = "0" + WaitForPositionmm.ToString
+                            If WaitSeconds <> 59 Then
+                                WaitSeconds = WaitSeconds + 1
+                                If WaitSeconds < 10 Then
+                                    SecondsText = "0" + WaitSeconds.ToString
                                 Else
-                                    WaitForMM = WaitForPositionmm.ToString
+                                    SecondsText = WaitSeconds.ToString
                                 End If
-                                If WaitForPositionhh <> 0 Then
-                                    GridControl(0, 0).Value = WaitForPositionhh.ToString + ":" + WaitForMM
+                                If WaitMinutes <> 0 Then
+                                    GridControl(0, 0).Value = WaitMinutes.ToString + ":" + SecondsText
                                 Else
-                                    GridControl(0, 0).Value = ":" + WaitForMM
+                                    GridControl(0, 0).Value = ":" + SecondsText
                                 End If
 
                             Else
-                                WaitForPositionhh = WaitForPositionhh + 1
-                                GridControl(0, 0).Value = WaitForPositionhh.ToString + ":00"
+                                WaitMinutes = WaitMinutes + 1
+                                GridControl(0, 0).Value = WaitMinutes.ToString + ":00"
                             End If
 
                         End If
