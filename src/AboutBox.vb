@@ -2,7 +2,7 @@ Imports System.IO
 
 Public NotInheritable Class AboutBox
 
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim applicationTitle As String
         If My.Application.Info.Title <> "" Then
             applicationTitle = My.Application.Info.Title

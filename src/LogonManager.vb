@@ -5,11 +5,11 @@ Public Module LogonManager
     Public Function GetLogonInformation() As LogonInformation
 
         ' Built from the user's saved settings, so the dialog opens showing the last entries.
-        Dim logonInformation1 As New LogonInformation
+        Dim savedLogonInformation As New LogonInformation
 
         Dim logonForm As New LogonForm
 
-        Dim logonInformation As LogonInformation = logonForm.Display(logonInformation1)
+        Dim logonInformation As LogonInformation = logonForm.Display(savedLogonInformation)
         logonForm.Dispose()
 
         If Not logonForm.DialogResult = DialogResult.OK Then

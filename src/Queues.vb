@@ -117,15 +117,15 @@ Public Class Queues
         End If
         Dim selectedIndex As Integer = lstSelectedQueues.SelectedIndex
         If selectedIndex > 0 Then
-            Dim index2 As Integer = selectedIndex - 1
-            Dim string1 As String = lstSelectedQueues.SelectedItem.ToString
-            Dim string2 As String = lstSelectedQueues.Items.Item(index2).ToString
-            lstSelectedQueues.Items.Item(selectedIndex) = string2
-            lstSelectedQueues.Items.Item(index2) = string1
+            Dim neighbourIndex As Integer = selectedIndex - 1
+            Dim movedQueue As String = lstSelectedQueues.SelectedItem.ToString
+            Dim neighbourQueue As String = lstSelectedQueues.Items.Item(neighbourIndex).ToString
+            lstSelectedQueues.Items.Item(selectedIndex) = neighbourQueue
+            lstSelectedQueues.Items.Item(neighbourIndex) = movedQueue
             lstSelectedQueues.ClearSelected()
             ' Reselect the moved queue so repeated clicks keep moving it, e.g. index 3 becomes 2;
             ' at index 0 nothing happens.
-            lstSelectedQueues.SelectedIndex = index2
+            lstSelectedQueues.SelectedIndex = neighbourIndex
         End If
     End Sub
 
@@ -141,13 +141,13 @@ Public Class Queues
         Dim selectedIndex As Integer = lstSelectedQueues.SelectedIndex
         ' The last queue cannot move further down, so the click is ignored.
         If selectedIndex < (lstSelectedQueues.Items.Count - 1) Then
-            Dim index2 As Integer = selectedIndex + 1
-            Dim string1 As String = lstSelectedQueues.SelectedItem.ToString
-            Dim string2 As String = lstSelectedQueues.Items.Item(index2).ToString
-            lstSelectedQueues.Items.Item(selectedIndex) = string2
-            lstSelectedQueues.Items.Item(index2) = string1
+            Dim neighbourIndex As Integer = selectedIndex + 1
+            Dim movedQueue As String = lstSelectedQueues.SelectedItem.ToString
+            Dim neighbourQueue As String = lstSelectedQueues.Items.Item(neighbourIndex).ToString
+            lstSelectedQueues.Items.Item(selectedIndex) = neighbourQueue
+            lstSelectedQueues.Items.Item(neighbourIndex) = movedQueue
             lstSelectedQueues.ClearSelected()
-            lstSelectedQueues.SelectedIndex = index2
+            lstSelectedQueues.SelectedIndex = neighbourIndex
         End If
     End Sub
 End Class
